@@ -17,8 +17,8 @@ Module Module1
       ByVal lParam As String) As IntPtr
 
     Declare Function FindWindow Lib "user32" Alias "FindWindowA" _
-    (ByVal lpClassName As String, _
-    ByVal lpWindowName As String _
+    (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, _
+    <MarshalAs(UnmanagedType.LPStr)> ByVal lpWindowName As String _
     ) As IntPtr
 
     Declare Function RegisterWindowMessage Lib "user32" _
@@ -29,6 +29,7 @@ Module Module1
     ''' Index of the window procedure for the Get/SetWindowLong calls.
     ''' </summary>
     Public Const GWL_WNDPROC As Short = (-4)
+    Public Const WM_SETTEXT As Integer = &HC
     Declare Function CallWindowProc Lib "user32" Alias "CallWindowProcA" _
     (ByVal lpPrevWndFunc As Integer, _
     ByVal hwnd As Integer, _

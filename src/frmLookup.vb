@@ -1,0 +1,3 @@
+Public Class frmLookup
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmSummary
+
+End Class
