@@ -34,6 +34,8 @@ Module Bar
     Sub Defaults()
         Program.Settings.Reset()
         Program.Settings.autoDownload = False
+        Connected = False
+        Logger32TextBoxhWnd = IntPtr.Zero
     End Sub
 
     Function Open() As frmMain
@@ -41,6 +43,12 @@ Module Bar
         Ui.WaitFor(Function() Program.Forms.frmMain.Visible)
         Return Program.Forms.frmMain
     End Function
+
+    ''' <summary>Logger32's side of the contact: the text it writes into the bar's box.</summary>
+    Sub Receive(main As frmMain, text As String)
+        SendMessage(main.RichTextBox1.Handle, WM_SETTEXT, 0, text)
+        Assert.True(Ui.WaitFor(Function() main.RichTextBox1.Text = text), main.RichTextBox1.Text)
+    End Sub
 
     Sub Close()
         If Program.Forms.frmMain.Visible Then Program.Forms.frmMain.Close()

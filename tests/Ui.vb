@@ -5,7 +5,7 @@ Imports System.Runtime.ExceptionServices
 ''' <summary>
 ''' Runs the tests' WinForms work on one thread, as the program runs on one, and answers the
 ''' dialogs that the program opens: message boxes are closed and their texts kept, a file dialog
-''' is given the file that the test chose.
+''' is given the file that the test chose. The forms left open are closed after each test.
 ''' </summary>
 Module Ui
     Private ReadOnly Work As New BlockingCollection(Of Action)
@@ -37,6 +37,10 @@ Module Ui
                          Catch ex As Exception
                              failure = ExceptionDispatchInfo.Capture(ex)
                          End Try
+                         For Each shown In Application.OpenForms.Cast(Of Form)().ToList()
+                             If Not shown.IsDisposed Then shown.Close()
+                         Next
+                         Pause(100)
                          done.Set()
                      End Sub)
             done.Wait()

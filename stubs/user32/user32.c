@@ -82,7 +82,8 @@ long PostMessageA(long hwnd, long msg, long wparam, long lparam)
 
 /* WM_SETTEXT replaces the whole text of the box: what this library typed there before (its
  * length is kept in a property of the window) is deleted with backspaces, then the new text is
- * typed, since Mono's text boxes ignore WM_SETTEXT. Any other message is posted. */
+ * typed, since Mono's text boxes ignore WM_SETTEXT. Mono loses a backspace where a line wraps, so
+ * twice as many are sent; those left over find nothing to delete. Any other message is posted. */
 long SendMessageA(long hwnd, long msg, long wparam, const char *text)
 {
     Display *d = open_display();
@@ -100,7 +101,7 @@ long SendMessageA(long hwnd, long msg, long wparam, const char *text)
             length = *(unsigned long *)value;
         XFree(value);
     }
-    for (unsigned long i = 0; i < length; i++)
+    for (unsigned long i = 0; i < 2 * length; i++)
         post(d, hwnd, WM_CHAR, 8, 0);
     unsigned long typed = text ? strlen(text) : 0;
     for (unsigned long i = 0; i < typed; i++)
