@@ -22,7 +22,7 @@ Partial Class frmBio
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.WebBrowser1 = New System.Windows.Forms.WebBrowser()
+        Me.WebBrowser1 = New WebBrowser()
         Me.SuspendLayout()
         '
         'WebBrowser1

@@ -201,7 +201,7 @@ Public Class frmMain
     Sub LogIn()
         ' The reply arrives in WebBrowser1_DocumentCompleted and sets idString, which Search
         ' needs.
-        WebBrowser1.Navigate("https://xmldata.qrz.com/xml/?username=" & userName & ";password=" & passWord)
+        WebBrowser1.Navigate(My.Settings.QRZxmlAddress & "?username=" & userName & ";password=" & passWord)
 
     End Sub
 
@@ -435,7 +435,7 @@ Public Class frmMain
         Label4.Text = "Searching " & strCall
         callString = "callsign=" & strCall
         TextBox1.Text = ""
-        WebBrowser1.Navigate("https://xmldata.qrz.com/xml/current/?s=" & idString & ";" & callString)
+        WebBrowser1.Navigate(My.Settings.QRZxmlAddress & "current/?s=" & idString & ";" & callString)
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
@@ -768,7 +768,7 @@ Public Class frmMain
         Dim client As New System.Net.WebClient()
         ' DownloadFile is synchronous and blocks the form until it finishes. It replaces any
         ' existing file of that name.
-        client.DownloadFile("http://www.eqsl.cc/qslcard/DownloadedFiles/AGMemberListDated.txt", eQSLFile)
+        client.DownloadFile(My.Settings.eQSLAddress & "AGMemberListDated.txt", eQSLFile)
         Label4.Text = "eQSL user list downloaded"
         Label4.ForeColor = Color.Black
     End Sub
@@ -927,7 +927,7 @@ Public Class frmMain
         TextBox5.Text = ""
         ' Credentials go in the query string. The reply is handled in
         ' WebBrowser2_DocumentCompleted.
-        WebBrowser2.Navigate("https://hamqth.com/adif.php?u=" & userNameHamQTH & "&p=" & passWordHamQTH & "&" & callString)
+        WebBrowser2.Navigate(My.Settings.HamQTHAddress & "adif.php?u=" & userNameHamQTH & "&p=" & passWordHamQTH & "&" & callString)
 
 
     End Sub

@@ -602,6 +602,33 @@ Namespace My
                 Me("fileNameAlert2") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://xmldata.qrz.com/xml/")>  _
+        Public ReadOnly Property QRZxmlAddress() As String
+            Get
+                Return CType(Me("QRZxmlAddress"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://hamqth.com/")>  _
+        Public ReadOnly Property HamQTHAddress() As String
+            Get
+                Return CType(Me("HamQTHAddress"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.eqsl.cc/qslcard/DownloadedFiles/")>  _
+        Public ReadOnly Property eQSLAddress() As String
+            Get
+                Return CType(Me("eQSLAddress"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
