@@ -30,9 +30,29 @@ Module Bar
         Return IO.File.GetLastWriteTimeUtc("played.raw")
     End Function
 
-    ''' <summary>Settings as a new user has them, with no automatic download.</summary>
+    ''' <summary>The folder of the program and of the services' replacement, as they run here.</summary>
+    Public ReadOnly Beside As String = Path.GetDirectoryName(GetType(Bar).Assembly.Location)
+    Private servicePort As Integer
+
+    ''' <summary>
+    ''' Settings as a new user has them, with no automatic download, pointed at the replacement of
+    ''' the lookup services (user name N0CALL, password secret), started here once.
+    ''' </summary>
     Sub Defaults()
+        If servicePort = 0 Then
+            Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+            probe.Start()
+            servicePort = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+            probe.Stop()
+            IO.File.WriteAllLines(Path.Combine(Beside, "callbook.txt"), {"W1ABC,CT,Hartford", "W1NEW,CT,Tolland", "K5JCK,TX,Jack", "KH6AB,HI,Hawaii"})
+            IO.File.WriteAllLines(Path.Combine(Beside, "AGMemberListDated.txt"), {"W1ABC,15-Jan-2024"})
+            Dim server As New Thread(Sub() Services.Services.Main({CStr(servicePort), "N0CALL", "secret", "3600"})) With {.IsBackground = True}
+            server.Start()
+        End If
         Program.Settings.Reset()
+        Program.Settings("QRZxmlAddress") = "http://127.0.0.1:" & servicePort & "/xml/"
+        Program.Settings("HamQTHAddress") = "http://127.0.0.1:" & servicePort & "/"
+        Program.Settings("eQSLAddress") = "http://127.0.0.1:" & servicePort & "/"
         Program.Settings.autoDownload = False
         Connected = False
         Logger32TextBoxhWnd = IntPtr.Zero

@@ -24,6 +24,7 @@ Public Class Logger32Tests
                    Dim logger As New Logger32.frmLogger32()
                    logger.Show()
                    PostMessage(logger.Handle, logger.Messages(0), 1, logger.Handle)
+                   Assert.True(Ui.WaitFor(Function() logger.Clients(0) <> IntPtr.Zero))
                    Dim main = Bar.Open()
                    Assert.True(Ui.WaitFor(Function() Connected))
                    Assert.Equal(RegisterWindowMessage("Logger32 2"), L32Msg)
