@@ -374,10 +374,10 @@ Public Class frmMain
         flagNotConfirmed = False
         ' The confirmed list is checked first, so only counties that are not confirmed reach the
         ' other two branches.
-        If InStr(tempCNTYcfmed, tempStringCNTY, CompareMethod.Binary) Then
+        If InStr(tempCNTYcfmed, tempStringCNTY & vbCrLf, CompareMethod.Binary) Then
             frmLookup.Label6.Text = "confirmed"
             frmLookup.Label6.ForeColor = Color.Black
-        ElseIf InStr(tempCNTYnotcfmed, tempStringCNTY, CompareMethod.Binary) Then
+        ElseIf InStr(tempCNTYnotcfmed, tempStringCNTY & vbCrLf, CompareMethod.Binary) Then
             frmLookup.Label6.Text = "not confirmed"
             frmLookup.Label6.ForeColor = Color.Red
             If ToolStripMenuItem3.Checked Then PlaySound()

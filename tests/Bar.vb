@@ -70,6 +70,28 @@ Module Bar
         Assert.True(Ui.WaitFor(Function() main.RichTextBox1.Text = text), main.RichTextBox1.Text)
     End Sub
 
+    Public Const Contact As String = "<CALL:5>W1ABC<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:8>Hartford"
+
+    ''' <summary>The bar on a logbook, logged in where QRZ is chosen, beside Logger32's stand-in.</summary>
+    Function Connect(logger As Logger32.frmLogger32) As frmMain
+        Program.Settings.fileName = Logbook("<CALL:5>W1ABC<DXCC:3>291<CNTY:11>CT,Hartford<QSL_RCVD:1>Y<EOR>",
+                                            "<CALL:5>K5JSN<DXCC:3>291<CNTY:10>TX,Jackson<QSL_RCVD:1>Y<EOR>",
+                                            "<CALL:5>KH6AB<DXCC:3>110<CNTY:9>HI,Hawaii<EOR>")
+        Program.Settings.username = "N0CALL"
+        Program.Settings.password = "secret"
+        Program.Settings.userNameHamQTH = "N0CALL"
+        Program.Settings.passWordHamQTH = "secret"
+        logger.Show()
+        Dim main = Open()
+        Assert.True(Ui.WaitFor(Function() Logger32TextBoxhWnd <> IntPtr.Zero))
+        Return main
+    End Function
+
+    Sub Lookup(logger As Logger32.frmLogger32, text As String)
+        logger.TextBox2.Text = text
+        logger.Button1.PerformClick()
+    End Sub
+
     Sub Close()
         If Program.Forms.frmMain.Visible Then Program.Forms.frmMain.Close()
         Ui.Pause(100)

@@ -1,33 +1,13 @@
 Public Class LookupTests
-    Private Const Contact As String = "<CALL:5>W1ABC<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:8>Hartford"
-
-    ''' <summary>The bar on a logbook, logged in where QRZ is chosen, beside Logger32's stand-in.</summary>
-    Private Function Connect(logger As Logger32.frmLogger32) As frmMain
-        Program.Settings.fileName = Bar.Logbook("<CALL:5>W1ABC<DXCC:3>291<CNTY:11>CT,Hartford<QSL_RCVD:1>Y<EOR>")
-        Program.Settings.username = "N0CALL"
-        Program.Settings.password = "secret"
-        Program.Settings.userNameHamQTH = "N0CALL"
-        Program.Settings.passWordHamQTH = "secret"
-        logger.Show()
-        Dim main = Bar.Open()
-        Assert.True(Ui.WaitFor(Function() Logger32TextBoxhWnd <> IntPtr.Zero))
-        Return main
-    End Function
-
-    Private Sub Lookup(logger As Logger32.frmLogger32, text As String)
-        logger.TextBox2.Text = text
-        logger.Button1.PerformClick()
-    End Sub
-
     <Fact>
     Sub QrzLogsInAtStartAndSendsTheStateAndCountyFound()
         Ui.Run(Sub()
                    Bar.Defaults()
                    Dim logger As New Logger32.frmLogger32()
-                   Dim main = Connect(logger)
+                   Dim main = Bar.Connect(logger)
                    Dim expires = Date.Now.AddYears(1).ToString("MMM d yyyy", Globalization.CultureInfo.InvariantCulture)
                    Assert.True(Ui.WaitFor(Function() main.ToolStripMenuItem1.Text = "Exp Date for QRZ XML: " & expires), main.ToolStripMenuItem1.Text)
-                   Lookup(logger, Contact)
+                   Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() logger.TextBox1.Text = "<STATE: 2>CT<CNTY: 8>Hartford"), logger.TextBox1.Text)
                    Assert.Equal({"W1ABC found", "State: CT, CNTY: Hartford"}, {main.Label4.Text, Program.Forms.frmLookup.Label1.Text})
                    Assert.True(Program.Forms.frmLookup.Visible)
@@ -39,12 +19,12 @@ Public Class LookupTests
         Ui.Run(Sub()
                    Bar.Defaults()
                    Dim logger As New Logger32.frmLogger32()
-                   Dim main = Connect(logger)
+                   Dim main = Bar.Connect(logger)
                    Assert.True(Ui.WaitFor(Function() idString <> ""))
-                   Lookup(logger, "<CALL:4>N0NE<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:8>Hartford")
+                   Bar.Lookup(logger, "<CALL:4>N0NE<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:8>Hartford")
                    Assert.True(Ui.WaitFor(Function() main.Label4.Text = "N0NE not found"), main.Label4.Text)
                    idString = "expired"
-                   Lookup(logger, Contact)
+                   Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() logger.TextBox1.Text = "<STATE: 2>CT<CNTY: 8>Hartford"), logger.TextBox1.Text)
                    Assert.Contains("Logger32 1: message 29, 0", logger.ListBox1.Items.Cast(Of String)())
                    Assert.NotEqual("expired", idString)
@@ -63,15 +43,15 @@ Public Class LookupTests
                    Program.Settings.UseQRZxml = False
                    Program.Settings.UseHamQTHadif = True
                    Dim logger As New Logger32.frmLogger32()
-                   Dim main = Connect(logger)
-                   Lookup(logger, Contact)
+                   Dim main = Bar.Connect(logger)
+                   Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() logger.TextBox1.Text = "<STATE: 2>CT<CNTY: 8>Hartford"), logger.TextBox1.Text)
                    Assert.Equal({"W1ABC  found", "CT,Hartford"}, {main.Label4.Text, Program.Forms.frmLookup.Label1.Text})
-                   Lookup(logger, "<CALL:4>N0NE<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:8>Hartford")
+                   Bar.Lookup(logger, "<CALL:4>N0NE<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:8>Hartford")
                    Assert.True(Ui.WaitFor(Function() main.Label4.Text = "N0NE not found"), main.Label4.Text)
                    Assert.False(Program.Forms.frmSetup.Visible)
                    passWordHamQTH = "wrong"
-                   Lookup(logger, Contact)
+                   Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() main.Label4.Text = "Username or Password error"), main.Label4.Text)
                    Assert.True(Program.Forms.frmSetup.Visible)
                End Sub)
@@ -84,17 +64,17 @@ Public Class LookupTests
                    Dim list = Path.Combine(Bar.Beside, "AGmemberlistdated.txt")
                    IO.File.Delete(list)
                    Dim logger As New Logger32.frmLogger32()
-                   Connect(logger)
-                   Lookup(logger, Contact)
+                   Bar.Connect(logger)
+                   Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() logger.TextBox1.Text = "<STATE: 2>CT<CNTY: 8>Hartford"))
                    Assert.Equal("", sendADIFeQSL)
                    IO.File.WriteAllLines(list, {"K1AA,01-Feb-2023", "W1ABC,15-Jan-2024"})
-                   For Each check In {(Contact, "<COMMENT:16>eQSL 15-Jan-2024"), ("<CALL:5>W1NEW<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:7>Tolland", "<COMMENT:13>not eQSL user")}
-                       Lookup(logger, check.Item1)
+                   For Each check In {(Bar.Contact, "<COMMENT:16>eQSL 15-Jan-2024"), ("<CALL:5>W1NEW<APP_COUNTRY:3>USA<STATE:2>CT<APP_CNTY:7>Tolland", "<COMMENT:13>not eQSL user")}
+                       Bar.Lookup(logger, check.Item1)
                        Assert.True(Ui.WaitFor(Function() sendADIFeQSL = check.Item2), sendADIFeQSL)
                    Next
                    Program.Forms.frmSetupMessage.RadioButton5.Checked = True
-                   Lookup(logger, Contact)
+                   Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() sendADIFeQSL = "<USER_3:16>eQSL 15-Jan-2024"), sendADIFeQSL)
                End Sub)
     End Sub
