@@ -57,7 +57,6 @@ Partial Class frmLookup
         Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "LocationLookup", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Location = My.MySettings.Default.LocationLookup
         Me.Name = "frmLookup"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Lookup"
         Me.TopMost = True
         Me.ResumeLayout(False)

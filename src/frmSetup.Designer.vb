@@ -123,7 +123,6 @@ Partial Class frmSetup
         Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "LocationSetup", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Location = My.MySettings.Default.LocationSetup
         Me.Name = "frmSetup"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Setup QRZ/HamQTH"
         Me.TopMost = True
         Me.ResumeLayout(False)

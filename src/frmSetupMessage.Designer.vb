@@ -162,7 +162,6 @@ Partial Class frmSetupMessage
         Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "LocationSetupMessage", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Location = My.MySettings.Default.LocationSetupMessage
         Me.Name = "frmSetupMessage"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Setup message and Logger32 field"
         Me.TopMost = True
         Me.GroupBox1.ResumeLayout(False)

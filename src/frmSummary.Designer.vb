@@ -83,7 +83,6 @@ Partial Class frmSummary
         Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "LocationSummary", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Location = My.MySettings.Default.LocationSummary
         Me.Name = "frmSummary"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "USACA summary"
         Me.TopMost = True
         Me.ResumeLayout(False)

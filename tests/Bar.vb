@@ -40,6 +40,7 @@ Module Bar
     ''' </summary>
     Sub Defaults()
         If servicePort = 0 Then
+            If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
             Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             probe.Start()
             servicePort = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
