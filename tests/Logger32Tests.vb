@@ -18,6 +18,18 @@ Public Class Logger32Tests
     End Sub
 
     <Fact>
+    Sub WhileLogger32IsNotRunningTheTimerLooksForItEveryFiveSeconds()
+        Ui.Run(Sub()
+                   Bar.Defaults()
+                   Dim main = Bar.Open()
+                   Assert.Equal({True, 5000}, {main.Timer.Enabled, main.Timer.Interval})
+                   Dim logger As New Logger32.frmLogger32()
+                   logger.Show()
+                   Assert.True(Ui.WaitFor(Function() Connected, 7000))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub ARefusedHandshakeTriesTheNextMessageUntilFiveAreRefused()
         Ui.Run(Sub()
                    Bar.Defaults()
