@@ -788,16 +788,15 @@ Public Class frmMain
 
 
     Private Sub Timer5_Tick(sender As Object, e As EventArgs) Handles Timer5.Tick
-
+        Timer5.Enabled = False
         eQSLPath = My.Application.Info.DirectoryPath
         eQSLFile = eQSLPath & "\AGmemberlistdated.txt"
         If File.Exists(eQSLFile) = False Then
             MsgBox("AGMemberListDated.txt not found" & vbCrLf & "Download AGMemberListDated.txt then reopen CheckCNTY")
         Else
-            ' The download only runs when the file already exists. Timer5 is disabled only after a
-            ' download, so the check repeats on each tick until then.
+            ' The download only runs when the file already exists. Timer5 fires once, so a missing
+            ' file is reported once instead of in a new message box every second.
             Download()
-            Timer5.Enabled = False
         End If
     End Sub
 

@@ -86,14 +86,15 @@ Public Class LookupTests
                    Dim list = Path.Combine(Bar.Beside, "AGmemberlistdated.txt")
                    IO.File.Delete(list)
                    Program.Settings.fileName = Bar.Logbook("<CALL:5>W1ABC<DXCC:3>291<CNTY:11>CT,Hartford<EOR>")
+                   Program.Settings.autoDownload = True
                    Dim main = Bar.Open()
-                   Assert.Contains("AGMemberListDated.txt not found", Ui.Messages)
+                   Ui.Pause(2500)
+                   Assert.Equal({"AGMemberListDated.txt not found", "AGMemberListDated.txt not found" & vbCrLf & "Download AGMemberListDated.txt then reopen CheckCNTY"}, Ui.Messages)
                    main.ToolStripMenuItem7.PerformClick()
                    Assert.Equal("W1ABC,15-Jan-2024", IO.File.ReadAllText(list).Trim())
                    Assert.Equal("eQSL user list downloaded", main.Label4.Text)
                    Bar.Close()
                    IO.File.WriteAllText(list, "old list")
-                   Program.Settings.autoDownload = True
                    main = Bar.Open()
                    Assert.True(Ui.WaitFor(Function() IO.File.ReadAllText(list).Trim() = "W1ABC,15-Jan-2024"))
                End Sub)
