@@ -21,7 +21,6 @@ Public Class LogbookTests
                    Assert.Equal("AK,Juneau" & vbCrLf & "CT,Hartford" & vbCrLf, tempCNTYcfmed)
                    Assert.Equal("HI,Hawaii" & vbCrLf & "TX,Jackson" & vbCrLf, tempCNTYnotcfmed)
                    Assert.Equal({4, 2, 2}, {totalWorked, totalCfmed, totalNotCfmed})
-                   Bar.Close()
                End Sub)
     End Sub
 End Class

@@ -13,7 +13,6 @@ Public Class Logger32Tests
                    Bar.Close()
                    Assert.True(Ui.WaitFor(Function() logger.Clients(0) = IntPtr.Zero))
                    Assert.StartsWith("Logger32 1: message 4,", CStr(logger.ListBox1.Items(logger.ListBox1.Items.Count - 1)))
-                   logger.Close()
                End Sub)
     End Sub
 
@@ -48,8 +47,6 @@ Public Class Logger32Tests
                    main = Bar.Open()
                    Assert.True(Ui.WaitFor(Function() Ui.Messages.Contains("Unable to connect to Logger32.  I tried 5 different registered messages and all were rejected")))
                    Assert.False(Connected)
-                   Bar.Close()
-                   logger.Close()
                End Sub)
     End Sub
 
@@ -69,7 +66,6 @@ Public Class Logger32Tests
                    Bar.Receive(main, "<CALL:5>VE1AA<APP_COUNTRY:6>Canada<STATE:2>NS<APP_CNTY:5>Kings")
                    Assert.Equal("", tempStringCNTY)
                    Assert.False(flagLookup)
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -85,7 +81,6 @@ Public Class Logger32Tests
                    Bar.Receive(main, "<APP_RADIO_MODE:2>CW<CALL:5>K1XYZ<APP_COUNTRY:3>USA")
                    Assert.Equal("", tempStringCNTY)
                    Assert.False(flagLookup)
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -113,8 +108,6 @@ Public Class Logger32Tests
                    Assert.True(Ui.WaitFor(Function() main.Label3.Text = "Received message 105"))
                    Assert.Equal("Using Radio 2", RadioInUse)
                    Assert.True(flagSpot)
-                   Bar.Close()
-                   logger.Close()
                End Sub)
     End Sub
 End Class

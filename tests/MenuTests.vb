@@ -15,7 +15,6 @@ Public Class MenuTests
                    Assert.False(setup.Visible)
                    Assert.Equal({"NEW ONE", "NEED QSL"}, {strNew, strNotConfirmed})
                    Assert.Equal({False, False, True, False, True}, {Program.Settings.QSLMSG, Program.Settings.USER_1, Program.Settings.USER_2, Program.Settings.COMMENT, Program.Settings.USER_3})
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -35,7 +34,6 @@ Public Class MenuTests
                    Assert.False(setup.Visible)
                    Assert.Equal({"N0QRZ", "secret", "N0HQ", "hidden"}, {userName, passWord, userNameHamQTH, passWordHamQTH})
                    Assert.Equal({"N0QRZ", "secret", "N0HQ", "hidden"}, {Program.Settings.username, Program.Settings.password, Program.Settings.userNameHamQTH, Program.Settings.passWordHamQTH})
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -53,7 +51,6 @@ Public Class MenuTests
                    Assert.Equal("QRZ XML", main.Label5.Text)
                    main.ToolStripMenuItem9.PerformClick()
                    Assert.Equal({False, True}, {main.ToolStripMenuItem9.Checked, main.ToolStripMenuItem10.Checked})
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -73,7 +70,6 @@ Public Class MenuTests
                        Assert.True(Ui.WaitFor(Function() Bar.Played() > before))
                    Next
                    Assert.Equal({wav, wav}, {Program.Settings.fileNameAlert, Program.Settings.fileNameAlert2})
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -106,7 +102,6 @@ Public Class MenuTests
                        Ui.Drag(grip, 10, 5, 40, 25)
                        Assert.True(Ui.WaitFor(Function() main.Location = start + New Size(30, 20)), main.Location.ToString())
                    Next
-                   Bar.Close()
                End Sub)
     End Sub
 End Class

@@ -11,7 +11,6 @@ Public Class StartTests
                    main.ToolStripMenuItem6.PerformClick()
                    Assert.True(Program.Forms.frmSummary.Visible)
                    Assert.Equal({" 2", " 1", " 1"}, {Program.Forms.frmSummary.Label4.Text, Program.Forms.frmSummary.Label5.Text, Program.Forms.frmSummary.Label6.Text})
-                   Bar.Close()
                End Sub)
     End Sub
 
@@ -23,7 +22,6 @@ Public Class StartTests
                    Dim main = Bar.Open()
                    Assert.Equal({"Logbook ADIF not found. Open correct Logbook ADIF."}, Ui.Messages)
                    Assert.Equal("QRZ XML", main.Label5.Text)
-                   Bar.Close()
                End Sub)
     End Sub
 End Class
