@@ -202,7 +202,7 @@ Partial Class frmMain
         Me.Label4.ForeColor = System.Drawing.Color.Black
         Me.Label4.Location = New System.Drawing.Point(1, 23)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(199, 15)
+        Me.Label4.Size = New System.Drawing.Size(199, 17)
         Me.Label4.TabIndex = 17
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
