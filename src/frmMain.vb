@@ -216,6 +216,8 @@ Public Class frmMain
         My.Settings.UseQRZxml = ToolStripMenuItem9.Checked
         My.Settings.UseHamQTHadif = ToolStripMenuItem10.Checked
         My.Settings.AudioAlert2 = ToolStripMenuItem12.Checked
+        My.Settings.newMessage = frmSetupMessage.TextBox1.Text
+        My.Settings.notConfirmedMessage = frmSetupMessage.TextBox2.Text
         frmSetup.Close()
         frmLookup.Close()
         frmSummary.Close()

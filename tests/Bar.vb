@@ -59,6 +59,14 @@ Module Bar
         Logger32TextBoxhWnd = IntPtr.Zero
     End Sub
 
+    ''' <summary>
+    ''' The settings read anew from user.config, as the next start reads them (Mono's Reload keeps
+    ''' the values that it has already read).
+    ''' </summary>
+    Sub Reload()
+        GetType(Program.MySettings).GetField("defaultInstance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, New Program.MySettings())
+    End Sub
+
     Function Open() As frmMain
         Program.Forms.frmMain.Show()
         Ui.WaitFor(Function() Program.Forms.frmMain.Visible)

@@ -19,6 +19,27 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Sub SetupMessageTextsComeBackAtTheNextStart()
+        Ui.Run(Sub()
+                   Bar.Defaults()
+                   ' A new user: the user.config just saved is deleted.
+                   Program.Settings.Save()
+                   IO.File.Delete(Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config",
+                                                     SearchOption.AllDirectories).OrderBy(Function(saved) IO.File.GetLastWriteTimeUtc(saved)).Last())
+                   Bar.Reload()
+                   Dim main = Bar.Open()
+                   main.ToolStripMenuItem11.PerformClick()
+                   Program.Forms.frmSetupMessage.TextBox1.Text = "NEW ONE"
+                   Program.Forms.frmSetupMessage.Button1.PerformClick()
+                   main.Close()
+                   Program.Settings.Save()
+                   Bar.Reload()
+                   Bar.Open()
+                   Assert.Equal({"NEW ONE", "not confirmed"}, {strNew, strNotConfirmed})
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub SetupQrzHamQthAppliesTheCredentials()
         Ui.Run(Sub()
                    Bar.Defaults()
