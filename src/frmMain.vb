@@ -477,8 +477,9 @@ Public Class frmMain
             lenExpDate = posTo - posFrom
             ExpDateString = Mid(TextBox1.Text, posFrom, lenExpDate)
             strArryDate = Split(ExpDateString, " ")
-            ' SubExp must split into at least five space-separated words, or index 4 throws.
-            ExpDateString = strArryDate(1) & " " & strArryDate(2) & " " & strArryDate(4)
+            ' A SubExp of five words or more gives month, day and year. A shorter one, such as
+            ' "non-subscriber" for an account without a subscription, is shown as it is.
+            If UBound(strArryDate) >= 4 Then ExpDateString = strArryDate(1) & " " & strArryDate(2) & " " & strArryDate(4)
             Label5.BackColor = Color.LightGreen
             ToolStripMenuItem1.Text = "Exp Date for QRZ XML: " & ExpDateString
         End If
@@ -558,9 +559,12 @@ Public Class frmMain
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         Timer2.Enabled = False
         ' Skipped when no callsign has been parsed yet. allClear runs first so that the repeated
-        ' search starts from empty state.
+        ' search starts from empty state. The contact and its eQSL field are then read again, as for
+        ' message 109, because CheckCNTY needs them after the search.
         If strCall <> "" Then
             allClear()
+            RichTextBox1_TextChanged(RichTextBox1, EventArgs.Empty)
+            checkEQSL()
             Search()
         End If
     End Sub
@@ -767,10 +771,17 @@ Public Class frmMain
 
     End Sub
     Private Sub Download()
-        Dim client As New System.Net.WebClient()
-        ' DownloadFile is synchronous and blocks the form until it finishes. It replaces any
-        ' existing file of that name.
-        client.DownloadFile(My.Settings.eQSLAddress & "AGMemberListDated.txt", eQSLFile)
+        Using client As New System.Net.WebClient()
+            ' DownloadData is synchronous and blocks the form until it finishes. The list then
+            ' replaces any existing file of that name, which a failed download leaves as it was.
+            Try
+                File.WriteAllBytes(eQSLFile, client.DownloadData(My.Settings.eQSLAddress & "AGMemberListDated.txt"))
+            Catch ex As System.Net.WebException
+                Label4.Text = "eQSL user list download failed"
+                Label4.ForeColor = Color.Red
+                Exit Sub
+            End Try
+        End Using
         Label4.Text = "eQSL user list downloaded"
         Label4.ForeColor = Color.Black
     End Sub

@@ -11,6 +11,12 @@ Public Class LookupTests
                    Assert.True(Ui.WaitFor(Function() logger.TextBox1.Text = "<STATE: 2>CT<CNTY: 8>Hartford"), logger.TextBox1.Text)
                    Assert.Equal({"W1ABC found", "State: CT, CNTY: Hartford"}, {main.Label4.Text, Program.Forms.frmLookup.Label1.Text})
                    Assert.True(Program.Forms.frmLookup.Visible)
+                   Dim login = Path.Combine(Bar.Folder, "login.xml")
+                   IO.File.WriteAllText(login, "<QRZDatabase><Session><Key>k</Key><SubExp>non-subscriber</SubExp></Session></QRZDatabase>")
+                   Program.Settings("QRZxmlAddress") = New Uri(login).AbsoluteUri
+                   main.SetupToolStripMenuItem.PerformClick()
+                   Program.Forms.frmSetup.Button1.PerformClick()
+                   Assert.True(Ui.WaitFor(Function() main.ToolStripMenuItem1.Text = "Exp Date for QRZ XML: non-subscriber"), main.ToolStripMenuItem1.Text)
                End Sub)
     End Sub
 
@@ -27,6 +33,7 @@ Public Class LookupTests
                    Bar.Lookup(logger, Bar.Contact)
                    Assert.True(Ui.WaitFor(Function() logger.TextBox1.Text = "<STATE: 2>CT<CNTY: 8>Hartford"), logger.TextBox1.Text)
                    Assert.Contains("Logger32 1: message 29, 0", logger.ListBox1.Items.Cast(Of String)())
+                   Assert.True(Ui.WaitFor(Function() Program.Forms.frmLookup.Label6.Text = "confirmed"), Program.Forms.frmLookup.Label6.Text)
                    Assert.NotEqual("expired", idString)
                    main.SetupToolStripMenuItem.PerformClick()
                    Program.Forms.frmSetup.TextBox2.Text = "wrong"
@@ -97,6 +104,10 @@ Public Class LookupTests
                    IO.File.WriteAllText(list, "old list")
                    main = Bar.Open()
                    Assert.True(Ui.WaitFor(Function() IO.File.ReadAllText(list).Trim() = "W1ABC,15-Jan-2024"))
+                   Program.Settings("eQSLAddress") = New Uri(Path.Combine(Bar.Folder, "missing") & "/").AbsoluteUri
+                   main.ToolStripMenuItem7.PerformClick()
+                   Assert.Equal("eQSL user list download failed", main.Label4.Text)
+                   Assert.Equal("W1ABC,15-Jan-2024", IO.File.ReadAllText(list).Trim())
                End Sub)
     End Sub
 End Class
