@@ -165,7 +165,7 @@ Module Module1
         ' exactly; a zero handle means no such window exists.
         L32hWnd = FindWindow(vbNullString, "Logger32")
         With My.Forms.frmMain
-            If L32hWnd = CType(0, IntPtr) Then
+            If L32hWnd = 0 Then
                 ' The logger is not running yet, so the timer retries later; isLogger32There is
                 ' the delay in milliseconds and must be at least 1, or setting Interval throws.
                 .Timer.Interval = isLogger32There
@@ -180,7 +180,7 @@ Module Module1
                 L32Msg = RegisterWindowMessage("Logger32 1")
                 ' PostMessage queues the message and returns without waiting; GhW must already
                 ' hold this program's window handle, since it travels as lParam.
-                PostMessage(L32hWnd, L32Msg, CType(1, IntPtr), GhW)
+                PostMessage(L32hWnd, L32Msg, 1, GhW)
             End If
         End With
     End Sub
