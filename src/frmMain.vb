@@ -229,45 +229,36 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer_Tick(eventSender As Object, eventArgs As EventArgs) Handles Timer.Tick
-        Dim L32hWnd1 As String
-        Dim L32String As String
         ' While Timer.Interval equals isLogger32There, each tick looks for the logging program's
         ' window. If FindWindow returns 0, the sub exits before the timer is disabled, so polling
         ' continues until the window exists.
         If (Timer.Interval = isLogger32There) Then
-            L32hWnd1 = Nothing
-            L32String = "Logger32"
-            L32hWnd = FindWindow(L32hWnd1, L32String)
+            L32hWnd = FindWindow(vbNullString, "Logger32")
             If (L32hWnd = 0) Then
                 Exit Sub
             End If
             Timer.Enabled = False
-            L32String = "Logger32 1"
-            L32Msg = RegisterWindowMessage(L32String)
+            L32Msg = RegisterWindowMessage("Logger32 1")
             tBuffer = "Logger32 1"
             PostMessage(L32hWnd, L32Msg, 1, GhW)
         ElseIf (L32Msg = RegisterWindowMessage("Logger32 1")) Then
             tBuffer = "Logger32 2"
-            L32String = "Logger32 2"
-            L32Msg = RegisterWindowMessage(L32String)
+            L32Msg = RegisterWindowMessage("Logger32 2")
             PostMessage(L32hWnd, L32Msg, 1, GhW)
 
         ElseIf (L32Msg = RegisterWindowMessage("Logger32 2")) Then
             tBuffer = "Logger32 3"
-            L32String = "Logger32 3"
-            L32Msg = RegisterWindowMessage(L32String)
+            L32Msg = RegisterWindowMessage("Logger32 3")
             PostMessage(L32hWnd, L32Msg, 1, GhW)
 
         ElseIf (L32Msg = RegisterWindowMessage("Logger32 3")) Then
             tBuffer = "Logger32 4"
-            L32String = "Logger32 4"
-            L32Msg = RegisterWindowMessage(L32String)
+            L32Msg = RegisterWindowMessage("Logger32 4")
             PostMessage(L32hWnd, L32Msg, 1, GhW)
 
         ElseIf (L32Msg = RegisterWindowMessage("Logger32 4")) Then
             tBuffer = "Logger32 5"
-            L32String = "Logger32 5"
-            L32Msg = RegisterWindowMessage(L32String)
+            L32Msg = RegisterWindowMessage("Logger32 5")
             PostMessage(L32hWnd, L32Msg, 1, GhW)
 
         ElseIf (L32Msg = RegisterWindowMessage("Logger32 5")) Then
