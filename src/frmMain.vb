@@ -354,8 +354,8 @@ Public Class frmMain
     End Sub
     ''' <summary>
     ''' Classifies tempStringCNTY as confirmed, not confirmed or new, then sends the matching
-    ''' message field together with the eQSL field. If there is no state, it returns with both flags
-    ''' cleared.
+    ''' message field together with the eQSL field. If there is no state, it returns before the
+    ''' flags are cleared, so both keep their values.
     ''' </summary>
     Private Sub CheckCNTY()
         frmLookup.Label6.Text = tempStringCNTY
